@@ -4,7 +4,7 @@ Class Program
     ''' The Taskbar constructor throws InvalidOperationException if the taskbar position cannot be
     ''' read.
     ''' </summary>
-    Private Shared Sub Main(ByVal args() As String)
+    Public Shared Sub Main(ByVal args() As String)
         Dim tb As New Taskbar()
         System.Console.WriteLine("Position: {0}, AlwaysOnTop: {1}; AutoHide: {2}; Bounds: {3}", tb.Position, tb.AlwaysOnTop, tb.AutoHide, tb.Bounds)
         ' Keeps the console window open until Enter is pressed.

@@ -34,3 +34,39 @@ Public NotInheritable Class User32
     Private Sub New()
     End Sub
 End Class
+
+''' <summary>
+''' The screen edge a taskbar is docked to, as uEdge holds it.
+''' </summary>
+Public Enum TaskbarPosition
+    Left = 0
+    Top = 1
+    Right = 2
+    Bottom = 3
+End Enum
+
+''' <summary>
+''' The SHAppBarMessage messages that the taskbar class sends.
+''' </summary>
+Public Enum ABM As UInteger
+    GetState = 4
+    GetTaskbarPos = 5
+End Enum
+
+<StructLayout(LayoutKind.Sequential)> _
+Public Structure APPBARDATA
+    Public cbSize As UInteger
+    Public hWnd As IntPtr
+    Public uCallbackMessage As UInteger
+    Public uEdge As UInteger
+    Public rc As RECT
+    Public lParam As IntPtr
+End Structure
+
+<StructLayout(LayoutKind.Sequential)> _
+Public Structure RECT
+    Public left As Integer
+    Public top As Integer
+    Public right As Integer
+    Public bottom As Integer
+End Structure
