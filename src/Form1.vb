@@ -43,7 +43,7 @@ Public Class Form1
                     GraphicsUnit.Pixel)
 
         ' GetUserPic loads this fixed path right after the call.
-        bmpOut.Save(Application.StartupPath & "\user.png", ImageFormat.Png)
+        bmpOut.Save(RealPath(Application.StartupPath & "\user.png"), ImageFormat.Png)
         ' tidy up
         origImage.Dispose()
         imgIn.Dispose()
@@ -55,7 +55,7 @@ Public Class Form1
         Dim WshShell As New WshShellClass
         Dim Shortcut As IWshRuntimeLibrary.IWshShortcut
         Shortcut = WshShell.CreateShortcut(Application.StartupPath & "\links\" & xFile & ".lnk")
-        Shortcut.TargetPath = xFileName
+        Shortcut.TargetPath = RealPath(xFileName)
         Shortcut.Save()
     End Sub
     Private Sub PictureBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PictureBox1.DragDrop
@@ -74,7 +74,7 @@ Public Class Form1
             Dim lnkFile As Object = strFileDrop
             Dim shortcut1 As Object
             Dim wshShell As Object = CreateObject("WScript.Shell")
-            shortcut1 = wshShell.CreateShortcut(lnkFile)
+            shortcut1 = wshShell.CreateShortcut(RealPath(lnkFile))
             ' A dropped shortcut is replaced by its target, so the favourite points at the target,
             ' not at the dropped .lnk.
             strFileDrop = shortcut1.TargetPath
@@ -221,7 +221,7 @@ ErrHandler:
             picTile.Image = Nothing
             picTile.Refresh()
             Application.DoEvents()
-            picTile.ImageLocation = Application.StartupPath & "\tile.png"
+            picTile.ImageLocation = RealPath(Application.StartupPath & "\tile.png")
             picTile.Load()
             picTile.Refresh()
             Application.DoEvents()
@@ -314,9 +314,9 @@ ErrHandler:
     Dim lLeft As Integer = 9
     Dim iCount As Integer = 1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        picTemp.Image.Save(Application.StartupPath & "\temp.png", Imaging.ImageFormat.Png)
+        picTemp.Image.Save(RealPath(Application.StartupPath & "\temp.png"), Imaging.ImageFormat.Png)
         If System.IO.File.Exists(Application.StartupPath & "\temp.png") Then
-            picTemp.ImageLocation = Application.StartupPath & "\temp.png"
+            picTemp.ImageLocation = RealPath(Application.StartupPath & "\temp.png")
             picTemp.Load()
         End If
         ' Colours are set before LastTab because LoadCircle copies picColor and the form
@@ -393,9 +393,9 @@ ErrHandler:
             FileCopy(imagePath, Application.StartupPath & "\" & Environment.UserName.ToString() & ".bmp")
             ' 42 matches PictureBox2's 42 x 42 size. ResizeImageFile writes user.png, which is
             ' loaded next.
-            ResizeImageFile(Application.StartupPath & "\" & Environment.UserName.ToString() & ".bmp", 42)
+            ResizeImageFile(RealPath(Application.StartupPath & "\" & Environment.UserName.ToString() & ".bmp"), 42)
             Application.DoEvents()
-            PictureBox2.ImageLocation = Application.StartupPath & "\user.png"
+            PictureBox2.ImageLocation = RealPath(Application.StartupPath & "\user.png")
             PictureBox2.Load()
             PictureBox2.Visible = True
             Application.DoEvents()
@@ -412,7 +412,7 @@ ErrHandler:
             On Error Resume Next
             Dim myprocess As System.Diagnostics.Process = New Process()
             With myprocess
-                .StartInfo.FileName = sender.tag
+                .StartInfo.FileName = RealPath(sender.tag)
                 ' A Tag with no dot is treated as a folder and also used as the working directory.
                 If InStr(sender.tag, ".") <> 0 Then
                     .StartInfo.WorkingDirectory = Nothing
@@ -430,11 +430,11 @@ ErrHandler:
             ' from links and redraws. On the other tabs it copies the clicked shortcut into links
             ' under its base name, making it a favourite.
             If startMenu = False And pinned = False And desktop = False Then
-                Kill(sender.tag)
+                Kill(RealPath(sender.tag))
                 RedoList(Application.StartupPath & "\links")
             Else
                 Dim nname As String = System.IO.Path.GetFileNameWithoutExtension(sender.tag)
-                FileCopy(sender.tag, Application.StartupPath & "\links\" & nname & ".lnk")
+                FileCopy(RealPath(sender.tag), Application.StartupPath & "\links\" & nname & ".lnk")
             End If
         End If
     End Sub

@@ -260,7 +260,7 @@ Public Class Form2
             picNewTile.Image = PictureBox2.Image
             ' SetTile copies this file, so the save must come first. The TEMP folder under the
             ' startup path must already exist.
-            PictureBox2.Image.Save(Application.StartupPath & "\TEMP\NewTile.png", Imaging.ImageFormat.Png)
+            PictureBox2.Image.Save(RealPath(Application.StartupPath & "\TEMP\NewTile.png"), Imaging.ImageFormat.Png)
             SetTile()
         End If
     End Sub
@@ -269,7 +269,7 @@ Public Class Form2
         ' Copies the staged tile over TILE.Png and reloads the preview from disk. It then rebuilds
         ' Form1's list from the links folder so the bar shows the new tile.
         FileCopy(Application.StartupPath & "\TEMP\NewTile.png", Application.StartupPath & "\TILE.Png")
-        picOldTile.ImageLocation = Application.StartupPath & "\TILE.Png"
+        picOldTile.ImageLocation = RealPath(Application.StartupPath & "\TILE.Png")
         picOldTile.Load()
         picOldTile.Refresh()
         Form1.RedoList(Application.StartupPath & "\links")
@@ -356,7 +356,7 @@ Public Class Form2
         ' Top comes from Form1 first; CheckPosition overrides it only when Form1 is hidden.
         Me.Top = Form1.Top
         CheckPosition()
-        picOldTile.ImageLocation = Application.StartupPath & "\TILE.png"
+        picOldTile.ImageLocation = RealPath(Application.StartupPath & "\TILE.png")
         picOldTile.Load()
         ListFiles(Application.StartupPath & "\Overlays", "*.png", False)
         picCurBG.BackColor = Form1.BackColor
@@ -575,7 +575,7 @@ Public Class Form2
         ' Needs TEMP\NewTile.png to exist. Only Cover_Click writes it in this form, so SAVE before
         ' any tile is chosen fails in FileCopy.
         FileCopy(Application.StartupPath & "\TEMP\NewTile.png", Application.StartupPath & "\TILE.Png")
-        picOldTile.ImageLocation = Application.StartupPath & "\TILE.Png"
+        picOldTile.ImageLocation = RealPath(Application.StartupPath & "\TILE.Png")
         picOldTile.Load()
         picOldTile.Refresh()
         Form1.RedoList(Application.StartupPath & "\links")

@@ -1,15 +1,239 @@
+''' <summary>
+''' Jobs 1 to 12: the bar, from its start to its rows, tabs, clicks, drops and pictures.
+''' </summary>
 Public Class Form1Tests
+    Inherits BarTest
+
+    Private Shared ReadOnly StartMenu As String = Path.Combine(Environment.GetEnvironmentVariable("ALLUSERSPROFILE"), "Microsoft", "Windows", "Start Menu")
+    Private Shared ReadOnly Desktop As String = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
+    Private Shared ReadOnly QuickLaunch As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Microsoft", "Internet Explorer", "Quick Launch")
+
+    Public Sub New()
+        For Each folder As String In {StartMenu, Desktop, QuickLaunch}
+            If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Next
+    End Sub
+
     <Fact>
-    Public Sub RedoListShowsARowForEachShortcut()
-        Settings().Reset()
+    Public Sub StartOpensTheSavedLookAndTab()
+        Settings().Align = "Right"
+        Settings().BGColor = "Red"
+        Settings().Trans = 0.5
+        Settings().LastTab = "fav"
+        Settings().Save()
+        MakeShortcut(Links(), "notes", "/bin/true")
+        Dim pictures As String = NewFolder(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Temp"))
+        Using picture As New Bitmap(100, 50)
+            picture.Save(Path.Combine(pictures, Environment.UserName & ".bmp"), Imaging.ImageFormat.Bmp)
+        End Using
+
+        Form1().Show()
+
+        Assert.Equal(Screen.PrimaryScreen.Bounds.Width - Form1().Width - 16, Form1().Left)
+        Assert.Equal(Color.Red.ToArgb(), Form1().BackColor.ToArgb())
+        Assert.Equal(0.5, Form1().Opacity, 2)
+        Assert.Equal(Environment.UserName, Form1().lblTemplate.Text)
+        Assert.Equal(New Size(42, 21), Form1().PictureBox2.Image.Size)
+        Assert.True(File.Exists(Path.Combine(Application.StartupPath, "temp.png")))
+        Assert.True(Directory.Exists(Path.Combine(Application.StartupPath, "TEMP")))
+        Assert.Equal({"Notes"}, RowNames())
+    End Sub
+
+    <Fact>
+    Public Sub AllListsBothStartMenusOnceEachSorted()
+        MakeShortcut(Path.Combine(StartMenu, "Programs", "Accessories"), "Notepad", "/bin/true")
+        MakeShortcut(Path.Combine(StartMenu, "Programs"), "my paint", "/bin/true")
+        Dim first As String = MakeShortcut(StartMenu, "NOTEPAD", "/bin/true")
+
+        ClickOn(Form1().Label3)
+
+        Assert.Equal({"My Paint", "Notepad"}, RowNames())
+        Assert.Equal(LCase(first), Rows()(1).Tag)
+        Assert.Equal("all", Settings().LastTab)
+    End Sub
+
+    <Fact>
+    Public Sub DesktopListsTheDesktopShortcuts()
+        Dim readme As String = MakeShortcut(Desktop, "Readme", "/bin/true")
+
+        ClickOn(Form1().Label4)
+
+        Assert.Equal({"Readme"}, RowNames())
+        Assert.Equal(LCase(readme), Rows()(0).Tag)
+        Assert.Equal("desktop", Settings().LastTab)
+    End Sub
+
+    <Fact>
+    Public Sub PinnedListsQuickLaunchWithTheUserPinnedFolders()
+        MakeShortcut(QuickLaunch, "Terminal", "/bin/true")
+        MakeShortcut(Path.Combine(QuickLaunch, "User Pinned", "TaskBar"), "Files", "/bin/true")
+
+        ClickOn(Form1().Label5)
+
+        Assert.Equal({"Files", "Terminal"}, RowNames())
+        Assert.Equal("pinned", Settings().LastTab)
+    End Sub
+
+    <Fact>
+    Public Sub FavListsTheLinksFolder()
+        MakeShortcut(Links(), "Editor", "/bin/true")
+
+        ClickOn(Form1().Label2)
+
+        Assert.Equal({"Editor"}, RowNames())
+        Assert.Equal("fav", Settings().LastTab)
+    End Sub
+
+    <Fact>
+    Public Sub RightClickOnATabOpensItsFoldersInExplorer()
+        Dim record As String = Nothing
+        Dim tools As String = NewFolder()
+        MakeProgram(tools, "explorer.exe", record)
+        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", tools & ":" & searchPath)
+        Try
+            Directory.CreateDirectory(Path.Combine(QuickLaunch, "User Pinned", "TaskBar"))
+            ClickOn(Form1().Label5, MouseButtons.Right)
+            Assert.True(WaitForFile(record))
+            Threading.Thread.Sleep(500)
+            Assert.Equal({QuickLaunch.Replace("/", "\"), QuickLaunch & "\User Pinned\TaskBar"}.Select(Function(folder) folder.Replace("\", "/")).OrderBy(Function(folder) folder), _
+                         File.ReadAllLines(record).Select(Function(folder) folder.Replace("\", "/")).OrderBy(Function(folder) folder))
+
+            File.Delete(record)
+            ClickOn(Form1().Label2, MouseButtons.Right)
+            Assert.True(WaitForFile(record))
+            Assert.Equal(Application.StartupPath & "\links", File.ReadAllText(record).Trim())
+            Assert.Empty(Rows())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LeftClickOnARowStartsItsTargetAndClosesTheBar()
+        Dim record As String = Nothing
+        Dim program As String = MakeProgram(NewFolder(), "Tool", record)
+        MakeShortcut(Desktop, "Tool", program)
+        ClickOn(Form1().Label4)
+        Dim bar As Global.TextBar.Form1 = Form1()
+
+        ClickOn(Rows()(0))
+
+        Assert.True(WaitForFile(record))
+        Assert.True(bar.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub RightClickOnARowCopiesItToFavOrDeletesTheFavourite()
+        MakeShortcut(Desktop, "Tool", "/bin/true")
+        ClickOn(Form1().Label4)
+        ClickOn(Rows()(0), MouseButtons.Right)
+        Dim favourite As String = Path.Combine(Links(), "tool.lnk")
+        Assert.True(File.Exists(favourite))
+        Assert.Equal("/bin/true", New IWshRuntimeLibrary.WshShellClass().CreateShortcut(favourite).TargetPath)
+
+        ClickOn(Form1().Label2)
+        Assert.Equal({"Tool"}, RowNames())
+        ClickOn(Rows()(0), MouseButtons.Right)
+        Assert.False(File.Exists(favourite))
+        Assert.Empty(Rows())
+    End Sub
+
+    <Fact>
+    Public Sub DroppingAShortcutMakesAFavouriteOfItsTarget()
         Dim folder As String = NewFolder()
-        Dim notepad As String = MakeShortcut(folder, "Notepad", "/bin/true")
-        Dim paint As String = MakeShortcut(folder, "my paint", "/bin/false")
+        Dim program As String = Path.Combine(folder, "tool")
+        Dim dropped As String = MakeShortcut(folder, "Tool Link", program)
 
-        Form1().RedoList(folder)
+        Raise(Form1().PictureBox1, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {dropped}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
 
-        Dim shown As List(Of Label) = Rows()
-        Assert.Equal({"           My Paint", "           Notepad"}, shown.Select(Function(row) row.Text))
-        Assert.Equal({LCase(paint), LCase(notepad)}, shown.Select(Function(row) CStr(row.Tag)))
+        Dim favourite As String = Path.Combine(Links(), "tool.lnk")
+        Assert.Equal(program, New IWshRuntimeLibrary.WshShellClass().CreateShortcut(favourite).TargetPath)
+        Assert.Equal({"Tool"}, RowNames())
+        Assert.Equal(Application.StartupPath & "\links\tool.lnk", Rows()(0).Tag)
+    End Sub
+
+    <Fact>
+    Public Sub RowsTakeTheChosenIconAndTurnBoldUnderThePointer()
+        MakeShortcut(Links(), "Tool", "/bin/true")
+        Settings().UseIcon = 1
+        Form1().RedoList(Links())
+        Assert.Same(Form1().picAddInvert.Image, Rows()(0).Image)
+        Settings().UseIcon = 4
+        Form1().RedoList(Links())
+        Assert.Null(Rows()(0).Image)
+
+        ' 5: the tile with the target's icon on it; the shell gives none here, so the fallback.
+        Settings().UseIcon = 5
+        Form1().RedoList(Links())
+        Assert.Equal(New Size(42, 42), Rows()(0).Image.Size)
+
+        Raise(Rows()(0), "OnMouseEnter", EventArgs.Empty)
+        Assert.True(Rows()(0).Font.Bold)
+        Raise(Rows()(0), "OnMouseLeave", EventArgs.Empty)
+        Assert.False(Rows()(0).Font.Bold)
+    End Sub
+
+    <Fact>
+    Public Sub TheWheelScrollsTheListAndTheSpinnerRunsWhileItBuilds()
+        For i As Integer = 1 To 20
+            MakeShortcut(Links(), "Tool " & i, "/bin/true")
+        Next
+        Dim spinning As New List(Of Boolean)
+        AddHandler Form1().Panel1.ControlAdded, Sub() spinning.Add(Form1().lCircle.Active AndAlso Form1().lCircle.Visible)
+        Form1().Show()
+        ClickOn(Form1().Label2)
+        Assert.Equal(20, spinning.Count)
+        Assert.All(spinning, Sub(active) Assert.True(active))
+        Assert.False(Form1().lCircle.Active)
+
+        Raise(Form1(), "OnActivated", EventArgs.Empty)
+        Dim panel As Panel = Form1().Panel1
+        Cursor.Position = panel.PointToScreen(New Point(panel.Width \ 2, panel.Height \ 2))
+        Dim wheel As Message = Message.Create(panel.Handle, &H20A, New IntPtr(-120 << 16), IntPtr.Zero)
+        Dim filter As IMessageFilter = Form1().GetType().GetField("filter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Form1())
+        Assert.True(filter.PreFilterMessage(wheel))
+        Assert.Equal(120, -panel.AutoScrollPosition.Y)
+    End Sub
+
+    <Fact>
+    Public Sub TheUserPictureOpensTheControlPanelAndTheClosePictureClosesBoth()
+        Dim record As String = Nothing
+        Dim tools As String = NewFolder()
+        MakeProgram(tools, "Control.exe", record)
+        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", tools & ":" & searchPath)
+        Try
+            ClickOn(Form1().PictureBox2)
+            Assert.True(WaitForFile(record))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+        End Try
+
+        Dim bar As Global.TextBar.Form1 = Form1()
+        Dim settingsWindow As Global.TextBar.Form2 = Form2()
+        bar.Show()
+        settingsWindow.Show()
+        ClickOn(bar.PictureBox3)
+        Assert.True(bar.IsDisposed)
+        Assert.True(settingsWindow.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub SettingsOpensTheWindowBesideTheBarAndClosesIt()
+        Form1().Show()
+        ClickOn(Form1().Label1)
+        Dim settingsWindow As Global.TextBar.Form2 = Form2()
+        Assert.True(settingsWindow.Visible)
+        Assert.Equal(Form1().Left + Form1().Width + 16, settingsWindow.Left)
+
+        ClickOn(Form1().Label1)
+        Assert.True(settingsWindow.IsDisposed)
+        Assert.True(Form3().Timer1.Enabled)
+        Dim until As Date = Now.AddSeconds(5)
+        While Form3().Timer1.Enabled AndAlso Now < until
+            Application.DoEvents()
+        End While
+        Assert.False(Form3().Timer1.Enabled)
     End Sub
 End Class
