@@ -591,15 +591,11 @@ ErrHandler:
         ListBox2.Sorted = My.Settings.Sorted
         ListBox3.Sorted = My.Settings.Sorted
         ListBox4.Sorted = My.Settings.Sorted
-        ' While pinned is set the lists are not cleared, so anything still in ListBox1 from an
-        ' earlier call is drawn again along with the new folder. The panel itself is always
-        ' cleared.
-        If pinned = False Then
-            ListBox1.Items.Clear()
-            ListBox2.Items.Clear()
-            ListBox3.Items.Clear()
-            ListBox4.Items.Clear()
-        End If
+        ' The lists and the panel are cleared on every call, so each folder is drawn from scratch.
+        ListBox1.Items.Clear()
+        ListBox2.Items.Clear()
+        ListBox3.Items.Clear()
+        ListBox4.Items.Clear()
 
         ' Resetting iCount restarts rows at the top. DoEvents lets the emptied panel paint before
         ' the listing runs.

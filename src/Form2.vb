@@ -268,7 +268,7 @@ Public Class Form2
     Private Sub SetTile()
         ' Copies the staged tile over TILE.Png and reloads the preview from disk. It then rebuilds
         ' Form1's list from the links folder so the bar shows the new tile.
-        FileCopy(Application.StartupPath & "\TEMP\NewTile.png", Application.StartupPath & "\TILE.Png")
+        FileCopy(Application.StartupPath & "\TEMP\NewTile.png", RealPath(Application.StartupPath & "\TILE.Png"))
         picOldTile.ImageLocation = RealPath(Application.StartupPath & "\TILE.Png")
         picOldTile.Load()
         picOldTile.Refresh()
@@ -574,7 +574,7 @@ Public Class Form2
     Private Sub Label6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label6.Click
         ' Needs TEMP\NewTile.png to exist. Only Cover_Click writes it in this form, so SAVE before
         ' any tile is chosen fails in FileCopy.
-        FileCopy(Application.StartupPath & "\TEMP\NewTile.png", Application.StartupPath & "\TILE.Png")
+        FileCopy(Application.StartupPath & "\TEMP\NewTile.png", RealPath(Application.StartupPath & "\TILE.Png"))
         picOldTile.ImageLocation = RealPath(Application.StartupPath & "\TILE.Png")
         picOldTile.Load()
         picOldTile.Refresh()
