@@ -91,18 +91,23 @@ Public Class Form1Tests
         MakeProgram(tools, "explorer.exe", record)
         Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", tools & ":" & searchPath)
+        Dim opened = Function(tab As Label, count As Integer) As String()
+                         If File.Exists(record) Then File.Delete(record)
+                         ClickOn(tab, MouseButtons.Right)
+                         Dim until As Date = Now.AddSeconds(5)
+                         While (Not File.Exists(record) OrElse File.ReadAllLines(record).Length < count) AndAlso Now < until
+                             Threading.Thread.Sleep(50)
+                         End While
+                         Return File.ReadAllLines(record).OrderBy(Function(folder) folder).ToArray()
+                     End Function
         Try
             Directory.CreateDirectory(Path.Combine(QuickLaunch, "User Pinned", "TaskBar"))
-            ClickOn(Form1().Label5, MouseButtons.Right)
-            Assert.True(WaitForFile(record))
-            Threading.Thread.Sleep(500)
-            Assert.Equal({QuickLaunch.Replace("/", "\"), QuickLaunch & "\User Pinned\TaskBar"}.Select(Function(folder) folder.Replace("\", "/")).OrderBy(Function(folder) folder), _
-                         File.ReadAllLines(record).Select(Function(folder) folder.Replace("\", "/")).OrderBy(Function(folder) folder))
-
-            File.Delete(record)
-            ClickOn(Form1().Label2, MouseButtons.Right)
-            Assert.True(WaitForFile(record))
-            Assert.Equal(Application.StartupPath & "\links", File.ReadAllText(record).Trim())
+            Dim pinned As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Microsoft\Internet Explorer\Quick Launch"
+            Assert.Equal({pinned, pinned & "\User Pinned\TaskBar"}, opened(Form1().Label5, 2))
+            Assert.Equal({Application.StartupPath & "\links"}, opened(Form1().Label2, 1))
+            Assert.Equal({Desktop}, opened(Form1().Label4, 1))
+            ' Here the per-user Start Menu has no folder, so Explorer is asked for an empty one.
+            Assert.Equal({"", Environment.GetEnvironmentVariable("ALLUSERSPROFILE") & "\Microsoft\Windows\Start Menu"}, opened(Form1().Label3, 2))
             Assert.Empty(Rows())
         Finally
             Environment.SetEnvironmentVariable("PATH", searchPath)
@@ -151,6 +156,16 @@ Public Class Form1Tests
         Assert.Equal(program, New IWshRuntimeLibrary.WshShellClass().CreateShortcut(favourite).TargetPath)
         Assert.Equal({"Tool"}, RowNames())
         Assert.Equal(Application.StartupPath & "\links\tool.lnk", Rows()(0).Tag)
+
+        ' A plain file becomes the target itself; a file from links/ gets no new shortcut.
+        Dim notes As String = Path.Combine(folder, "Notes.txt")
+        File.WriteAllText(notes, "")
+        For Each file As String In {notes, favourite}
+            Raise(Form1().PictureBox1, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {file}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Next
+        Assert.Equal(notes, New IWshRuntimeLibrary.WshShellClass().CreateShortcut(Path.Combine(Links(), "notes.lnk")).TargetPath)
+        Assert.Equal({"notes.lnk", "tool.lnk"}, Directory.GetFiles(Links()).Select(Function(file) Path.GetFileName(file)).OrderBy(Function(name) name))
+        Assert.Equal({"Tool", "Notes", "Tool"}, RowNames())
     End Sub
 
     <Fact>
