@@ -61,6 +61,17 @@ Module Bar
     End Function
 
     ''' <summary>
+    ''' Puts a recording program of that name first on PATH and returns the PATH before it.
+    ''' </summary>
+    Function PutOnPath(ByVal name As String, ByRef record As String) As String
+        Dim tools As String = NewFolder()
+        MakeProgram(tools, name, record)
+        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", tools & ":" & searchPath)
+        Return searchPath
+    End Function
+
+    ''' <summary>
     ''' The rows the bar shows, top to bottom.
     ''' </summary>
     Function Rows() As List(Of Label)

@@ -87,10 +87,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub RightClickOnATabOpensItsFoldersInExplorer()
         Dim record As String = Nothing
-        Dim tools As String = NewFolder()
-        MakeProgram(tools, "explorer.exe", record)
-        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", tools & ":" & searchPath)
+        Dim searchPath As String = PutOnPath("explorer.exe", record)
         Dim opened = Function(tab As Label, count As Integer) As String()
                          If File.Exists(record) Then File.Delete(record)
                          ClickOn(tab, MouseButtons.Right)
@@ -214,10 +211,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub TheUserPictureOpensTheControlPanelAndTheClosePictureClosesBoth()
         Dim record As String = Nothing
-        Dim tools As String = NewFolder()
-        MakeProgram(tools, "Control.exe", record)
-        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", tools & ":" & searchPath)
+        Dim searchPath As String = PutOnPath("Control.exe", record)
         Try
             ClickOn(Form1().PictureBox2)
             Assert.True(WaitForFile(record))
