@@ -25,8 +25,8 @@ Module Paths
     ''' <summary>
     ''' The path of the real file or folder that a Windows path names on this machine: backslashes
     ''' become the system's separator, and each part that exists takes the case it has in its
-    ''' folder; the rest is kept as given. System.IO maps such paths by itself here (MONO_IOMAP),
-    ''' but GDI+ and Process.Start take a path as it is.
+    ''' folder; the rest is kept as given. MONO_IOMAP turns the separators round for System.IO
+    ''' alone, and matches no other case, so GDI+, Process.Start and lower-cased names need this.
     ''' </summary>
     Function RealPath(ByVal path As String) As String
         Dim separator As Char = IO.Path.DirectorySeparatorChar
@@ -36,7 +36,7 @@ Module Paths
             Dim name As String = parts(i)
             Dim folder As String = If(real = "", separator.ToString(), real)
             If name <> "" AndAlso Directory.Exists(folder) Then
-                Dim entries = Directory.GetFileSystemEntries(folder).Select(Function(entry) IO.Path.GetFileName(entry))
+                Dim entries = Directory.GetFileSystemEntries(folder).Select(Function(entry) IO.Path.GetFileName(entry)).ToList()
                 If Not entries.Contains(name) Then
                     name = If(entries.FirstOrDefault(Function(entry) String.Equals(entry, name, StringComparison.OrdinalIgnoreCase)), name)
                 End If
