@@ -252,10 +252,12 @@ ErrHandler:
     End Sub
     Private Sub Form1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.ShowInTaskbar = False
-        Dim offscreen As Form = New Form()
-        offscreen.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
-        offscreen.ShowInTaskbar = False
-        Me.Owner = offscreen
+        If Me.Owner Is Nothing Then
+            Dim offscreen As Form = New Form()
+            offscreen.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedToolWindow
+            offscreen.ShowInTaskbar = False
+            Me.Owner = offscreen
+        End If
 
         filter = New CompanyUtils.Forms.ScrollPanelMessageFilter(Me.Panel1)
         Application.AddMessageFilter(filter)

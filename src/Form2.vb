@@ -334,15 +334,17 @@ Public Class Form2
     End Function
 
     ''' <summary>
-    ''' Activated fires every time the window regains focus, so each activation builds a new owner
-    ''' form and registers another filter for pnlOverlays.
+    ''' Activated fires every time the window regains focus, so each activation registers another
+    ''' filter for pnlOverlays; the owner form is made on the first activation only.
     ''' </summary>
     Private Sub Form2_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         ShowInTaskbar = False
-        Dim ParentFrm As New System.Windows.Forms.Form
-        ParentFrm.FormBorderStyle = FormBorderStyle.FixedToolWindow
-        ParentFrm.ShowInTaskbar = False
-        Owner = ParentFrm
+        If Owner Is Nothing Then
+            Dim ParentFrm As New System.Windows.Forms.Form
+            ParentFrm.FormBorderStyle = FormBorderStyle.FixedToolWindow
+            ParentFrm.ShowInTaskbar = False
+            Owner = ParentFrm
+        End If
         filter = New ScrollPanelMessageFilter(Me.pnlOverlays)
         Application.AddMessageFilter(filter)
     End Sub

@@ -145,6 +145,18 @@ Public Class Form2Tests
     End Sub
 
     <Fact>
+    Public Sub EachWindowKeepsTheOwnerOfItsFirstActivation()
+        For Each window As Form In {Form1(), Form2()}
+            Raise(window, "OnActivated", EventArgs.Empty)
+            Dim owner As Form = window.Owner
+            Raise(window, "OnActivated", EventArgs.Empty)
+
+            Assert.NotNull(owner)
+            Assert.Same(owner, window.Owner)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ResetRestoresEverySettingAndXCloses()
         Form1().PlaceWindow()
         ClickOn(Form2().lblRight)
