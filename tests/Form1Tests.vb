@@ -53,6 +53,20 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub ATabClickSavesTheSettingsNeverChangedAsTheirDefaults()
+        For Each saved As String In Directory.GetFiles(Environment.GetEnvironmentVariable("HOME"), "user.config", SearchOption.AllDirectories)
+            File.Delete(saved)
+        Next
+        Settings().Reload()
+        Form1().Show()
+
+        ClickOn(Form1().Label3)
+
+        Settings().Reload()
+        Assert.Equal({"Left", "Custom", "Custom", "1"}, {Settings().Align, Settings().BGColor, Settings().SecondColor, CStr(Settings().Trans)})
+    End Sub
+
+    <Fact>
     Public Sub DesktopListsTheDesktopShortcuts()
         Dim readme As String = MakeShortcut(Desktop, "Readme", "/bin/true")
 
