@@ -59,7 +59,7 @@ Public Class Form1
         Shortcut.Save()
     End Sub
     Private Sub PictureBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles PictureBox1.DragDrop
-        On Error Resume Next
+        On Error GoTo ErrHandler
         Dim strFileDrop As String
         Dim astr() As String = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
 
@@ -83,8 +83,9 @@ Public Class Form1
         End If
 
 
-        ' Files already inside the links folder get no new shortcut.
-        If InStr(strFileDrop, Application.StartupPath & "\links") <> 0 Then
+        ' Files already inside the links folder get no new shortcut. The folder is compared in lower
+        ' case, as strFileDrop is.
+        If InStr(strFileDrop, LCase(RealPath(Application.StartupPath & "\links"))) <> 0 Then
 
         Else
             WriteLnkFile(strFileDrop)
@@ -259,6 +260,7 @@ ErrHandler:
             Me.Owner = offscreen
         End If
 
+        Application.RemoveMessageFilter(filter)
         filter = New CompanyUtils.Forms.ScrollPanelMessageFilter(Me.Panel1)
         Application.AddMessageFilter(filter)
     End Sub
@@ -442,11 +444,15 @@ ErrHandler:
     End Sub
     Private Sub Cover_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim SelectedFont As Font = New Font("SegoeWP", 10, FontStyle.Bold)
+        Dim oldFont As Font = sender.font
         sender.font = SelectedFont
+        oldFont.Dispose()
     End Sub
     Private Sub Cover_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim SelectedFont As Font = New Font("SegoeWP", 10, FontStyle.Regular)
+        Dim oldFont As Font = sender.font
         sender.font = SelectedFont
+        oldFont.Dispose()
     End Sub
     Public Shared Function UpperCase(ByVal origText As String) As String
         ' Split keeps the empty pieces between repeated spaces, so MakeLink's padding survives: "
@@ -603,6 +609,9 @@ ErrHandler:
         ' the listing runs.
         iCount = 1
 
+        For i As Integer = Panel1.Controls.Count - 1 To 0 Step -1
+            Panel1.Controls(i).Dispose()
+        Next
         Panel1.Controls.Clear()
         Panel1.Refresh()
         Application.DoEvents()
@@ -634,6 +643,9 @@ ErrHandler:
 
         iCount = 1
 
+        For i As Integer = Panel1.Controls.Count - 1 To 0 Step -1
+            Panel1.Controls(i).Dispose()
+        Next
         Panel1.Controls.Clear()
         Panel1.Refresh()
         Application.DoEvents()

@@ -213,6 +213,7 @@ Public Class Form2
         ' The result is exactly xWid by xHei, so non-square files are stretched rather than
         ' letterboxed.
         myThumbnail = myBitmap.GetThumbnailImage(xWid, xHei, CallBack, IntPtr.Zero)
+        myBitmap.Dispose()
         Return myThumbnail
     End Function
 
@@ -334,8 +335,8 @@ Public Class Form2
     End Function
 
     ''' <summary>
-    ''' Activated fires every time the window regains focus, so each activation registers another
-    ''' filter for pnlOverlays; the owner form is made on the first activation only.
+    ''' Activated fires every time the window regains focus, so each activation replaces the filter
+    ''' for pnlOverlays; the owner form is made on the first activation only.
     ''' </summary>
     Private Sub Form2_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         ShowInTaskbar = False
@@ -345,8 +346,13 @@ Public Class Form2
             ParentFrm.ShowInTaskbar = False
             Owner = ParentFrm
         End If
+        Application.RemoveMessageFilter(filter)
         filter = New ScrollPanelMessageFilter(Me.pnlOverlays)
         Application.AddMessageFilter(filter)
+    End Sub
+
+    Private Sub Form2_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        Application.RemoveMessageFilter(filter)
     End Sub
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -440,6 +446,7 @@ Public Class Form2
         If e.Index >= 0 Then
             Dim itemText As String = CType(sender, ComboBox).Items.Item(e.Index).ToString()
             Dim itemFont As New Font("SegoeWP", 8.25, FontStyle.Regular)
+            itemFont.Dispose()
             itemFont = Me.Font
             Dim selector As Color = Color.FromName(itemText)
             Dim b As Brush = New SolidBrush(selector)
@@ -447,14 +454,16 @@ Public Class Form2
             ' The swatch starts 110 px in, past the colour name. Its width comes from the full
             ' item, so the part past the right edge is clipped.
             g.FillRectangle(b, r.X + 110, r.Y + 2, r.Width - 10, r.Height - 5)
+            b.Dispose()
         End If
     End Sub
 
     Private Sub cbGrad1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbGrad1.SelectedIndexChanged
         My.Settings.BGColor = cbGrad1.Text
-        ' Form1.BackColor is set before SetBGColor runs. This handler also fires when GetSettings
-        ' assigns cbGrad1.Text.
-        Form1.BackColor = Color.FromName(cbGrad1.Text)
+        ' Form1.BackColor is set before SetBGColor runs, opaque because a form refuses a clear
+        ' colour; SetBGColor then gives "Transparent" this window's colour. This handler also fires
+        ' when GetSettings assigns cbGrad1.Text.
+        Form1.BackColor = Color.FromArgb(255, Color.FromName(cbGrad1.Text))
         My.Settings.BGColor = cbGrad1.Text
         My.Settings.Save()
         Form1.SetBGColor()
@@ -646,11 +655,13 @@ Public Class Form2
         If e.Index >= 0 Then
             Dim itemText As String = CType(sender, ComboBox).Items.Item(e.Index).ToString()
             Dim itemFont As New Font("SegoeWP", 8.25, FontStyle.Regular)
+            itemFont.Dispose()
             itemFont = Me.Font
             Dim selector As Color = Color.FromName(itemText)
             Dim b As Brush = New SolidBrush(selector)
             g.DrawString(itemText, itemFont, Brushes.Black, r.X, r.Top)
             g.FillRectangle(b, r.X + 110, r.Y + 2, r.Width - 10, r.Height - 5)
+            b.Dispose()
         End If
     End Sub
 

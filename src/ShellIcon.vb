@@ -62,7 +62,11 @@ NoIcon:
 
     Public Shared Function ImageToIcon(ByVal SourceImage As Drawing.Image) As Drawing.Icon
         Dim bmp As New Drawing.Bitmap(SourceImage)
-        Dim ico As System.Drawing.Icon = Drawing.Icon.FromHandle(bmp.GetHicon)
+        Dim hIcon As IntPtr = bmp.GetHicon
+        ' As in GetIcon, the clone owns a copy, so the handle and the bitmap are released here.
+        Dim ico As System.Drawing.Icon = CType(Drawing.Icon.FromHandle(hIcon).Clone, Drawing.Icon)
+        Win32.DestroyIcon(hIcon)
+        bmp.Dispose()
         Return ico
     End Function
 

@@ -86,6 +86,11 @@ Public Class Form1Tests
 
         Assert.Equal({"Files", "Terminal"}, RowNames())
         Assert.Equal("pinned", Settings().LastTab)
+
+        ' Unsorted, each folder is listed once, not once for each of the three lookups.
+        Settings().Sorted = False
+        ClickOn(Form1().Label5)
+        Assert.Equal({"Terminal", "Files"}, RowNames())
     End Sub
 
     <Fact>
@@ -96,6 +101,12 @@ Public Class Form1Tests
 
         Assert.Equal({"Editor"}, RowNames())
         Assert.Equal("fav", Settings().LastTab)
+
+        ' Redrawing disposes the rows it takes away.
+        Dim shown As Label = Rows().Single()
+        ClickOn(Form1().Label2)
+        Assert.True(shown.IsDisposed)
+        Assert.Equal({"Editor"}, RowNames())
     End Sub
 
     <Fact>

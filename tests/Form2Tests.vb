@@ -35,6 +35,11 @@ Public Class Form2Tests
         ClickOn(Form2().PictureBox3)
         Assert.Equal("Custom", Settings().BGColor)
         Assert.Equal(Color.FromArgb(41, 41, 41).ToArgb(), Form1().BackColor.ToArgb())
+
+        ' "Transparent", the list's first name, gives the bar this window's colour: a form takes no clear one.
+        Form2().cbGrad1.SelectedItem = "Transparent"
+        Assert.Equal("Transparent", Settings().BGColor)
+        Assert.Equal(Form2().BackColor.ToArgb(), Form1().BackColor.ToArgb())
     End Sub
 
     <Fact>
@@ -145,15 +150,24 @@ Public Class Form2Tests
     End Sub
 
     <Fact>
-    Public Sub EachWindowKeepsTheOwnerOfItsFirstActivation()
+    Public Sub EachWindowKeepsTheOwnerOfItsFirstActivationAndOneScrollFilter()
+        ' Mono keeps the filters that Application.AddMessageFilter registers in this list.
+        Dim filters As Collections.ArrayList = GetType(Application).GetField("message_filters", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
         For Each window As Form In {Form1(), Form2()}
+            Dim registered As Integer = filters.Count
             Raise(window, "OnActivated", EventArgs.Empty)
             Dim owner As Form = window.Owner
             Raise(window, "OnActivated", EventArgs.Empty)
 
             Assert.NotNull(owner)
             Assert.Same(owner, window.Owner)
+            Assert.Equal(registered + 1, filters.Count)
         Next
+
+        ' The settings window takes its filter away when it is closed.
+        Dim open As Integer = filters.Count
+        Form2().Dispose()
+        Assert.Equal(open - 1, filters.Count)
     End Sub
 
     <Fact>
