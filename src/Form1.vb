@@ -13,8 +13,8 @@ Public Class Form1
     ''' landscape branch. The result is always written to user.png in the app folder, whatever the
     ''' input name.
     ''' </summary>
-    Public Shared Function ResizeImageFile(ByVal imageFile As String, _
-                                           ByVal targetSize As Integer)
+    Public Shared Sub ResizeImageFile(ByVal imageFile As String, _
+                                      ByVal targetSize As Integer)
         Dim origImage As Image = Image.FromFile(imageFile)
         Dim newW As Integer
         Dim newH As Integer
@@ -49,7 +49,7 @@ Public Class Form1
         imgIn.Dispose()
         bmpOut.Dispose()
         g.Dispose()
-    End Function
+    End Sub
     Private Sub WriteLnkFile(xFileName As String)
         Dim xFile As String = System.IO.Path.GetFileNameWithoutExtension(xFileName)
         Dim WshShell As New WshShellClass
@@ -483,7 +483,6 @@ ErrHandler:
         Dim i As FileSearch = New FileSearch(New DirectoryInfo(Path), FileType, "*")
 
         i.Search(Nothing, Nothing, Nothing)
-        Dim dupp As String
         Dim doup As Integer
         For Each file As FileInfo In i.Files
 
@@ -503,7 +502,6 @@ ErrHandler:
                 Else
                     doup += 1
                     Debug.Write(doup & "> " & lngname & " Exists!!!!" & vbNewLine)
-                    dupp = dupp & lngname & vbNewLine
                 End If
             Else
                 ListBox1.Items.Add(lngpath)

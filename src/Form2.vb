@@ -6,9 +6,6 @@ Imports System.IO
 Imports System.Drawing.Drawing2D.InterpolationMode
 Imports TextBar.CompanyUtils.Forms
 
-#Disable Warning BC42105
-#Disable Warning BC42105
-
 ''' <summary>
 ''' Settings window for the bar. Each control writes My.Settings, saves at once and pushes the
 ''' change to Form1, so there is no pending state to apply or cancel.
@@ -47,7 +44,6 @@ Public Class Form2
         Dim i As Integer = 0
         Dim Pictos As Integer = 0
         Dim FileCount As Integer = 0
-        Dim topPos As Integer
         Dim leftPos As Integer
         Dim r As Integer
         Dim ImgWid As Integer = 40 'specifies the width of the final image, change it to your liking.
@@ -130,10 +126,8 @@ Public Class Form2
         ListBox1.Items.Clear()
         pnlOverlays.Controls.Clear()
         pnlOverlays.AutoScroll = True
-        Dim dirPath As String = Path
         Dim i As Integer = 0
         Dim Pictos As Integer = 0
-        Dim topPos As Integer
         Dim leftPos As Integer
         Dim r As Integer
         Dim ImgWid As Integer = 40 'specifies the width of the final image, change it to your liking.
@@ -141,12 +135,8 @@ Public Class Form2
         Dim SearchParams As New FileSearch(New DirectoryInfo(Path), FileType, "*")
         SearchParams.Search(Nothing, Nothing, Nothing)
 
-        Dim j As Integer = 0
-
         For Each dra As IO.FileInfo In SearchParams.Files
             Dim fpath As String = dra.FullName
-            Dim fileName As String = LCase(IO.Path.GetFileNameWithoutExtension(fpath)) 'removes the filetype from the filename
-            fileName = LCase(fileName)
             ' Paths are lower-cased before they are stored, so Tag and tooltips carry the
             ' lower-case form.
             fpath = LCase(fpath)
