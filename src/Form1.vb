@@ -196,7 +196,7 @@ ErrHandler:
         ' Name is ByRef, so this padding also lands in the caller's variable. The leading spaces
         ' move the text clear of the image drawn at MiddleLeft.
         Name = "           " & Name
-        MyLabel.Text = UpperCase(Name)
+        MyLabel.Text = ProperCase(Name)
         ' UseIcon 0 to 4 pick fixed images, with 4 meaning none, and 5 builds a tile from the
         ' target's icon. Any other value leaves the label without an image.
         If My.Settings.UseIcon = 0 Then MyLabel.Image = picAddNormal.Image
@@ -341,13 +341,13 @@ ErrHandler:
         LastTab()
 
     End Sub
-    Private Sub LoadCircle(ByVal [Bool] As Boolean)
+    Private Sub LoadCircle(ByVal active As Boolean)
         ' The colours are copied on every call so the spinner follows theme changes.
         lCircle.Color = picColor.BackColor
         lCircle.BackColor = Me.BackColor
         lCircle.Refresh()
-        lCircle.Visible = [Bool]
-        lCircle.Active = [Bool]
+        lCircle.Visible = active
+        lCircle.Active = active
     End Sub
     Private Sub LastTab()
         LoadCircle(True)
@@ -454,19 +454,19 @@ ErrHandler:
         sender.font = SelectedFont
         oldFont.Dispose()
     End Sub
-    Public Shared Function UpperCase(ByVal origText As String) As String
+    Public Shared Function ProperCase(ByVal origText As String) As String
         ' Split keeps the empty pieces between repeated spaces, so MakeLink's padding survives: "
         ' my app" becomes "           My App".
         Dim words() As String = Split(origText, " ")
-        Dim styles As Integer = 0
+        Dim index As Integer = 0
 
         ' Convert each word in turn.
-        For styles = 0 To words.Length - 1
-            If words(styles).Length > 0 Then
-                words(styles) = UCase(Microsoft.VisualBasic.Left(words(styles), 1)) & _
-                                LCase(Mid(words(styles), 2))
+        For index = 0 To words.Length - 1
+            If words(index).Length > 0 Then
+                words(index) = UCase(Microsoft.VisualBasic.Left(words(index), 1)) & _
+                               LCase(Mid(words(index), 2))
             End If
-        Next styles
+        Next index
 
         Return Join(words, " ")
     End Function
@@ -480,11 +480,11 @@ ErrHandler:
         End If
     End Sub
     Sub Listfiles(ByVal Path As String, ByVal FileType As String)
-        Dim i As FileSearch = New FileSearch(New DirectoryInfo(Path), FileType, "*")
+        Dim search As FileSearch = New FileSearch(New DirectoryInfo(Path), FileType, "*")
 
-        i.Search(Nothing, Nothing, Nothing)
-        Dim doup As Integer
-        For Each file As FileInfo In i.Files
+        search.Search(Nothing, Nothing, Nothing)
+        Dim duplicates As Integer
+        For Each file As FileInfo In search.Files
 
             Dim lngpath = file.FullName
             Dim lngname As String
@@ -500,8 +500,8 @@ ErrHandler:
                     ListBox3.Items.Add(lngname)
                     ListBox1.Items.Add(lngpath)
                 Else
-                    doup += 1
-                    Debug.Write(doup & "> " & lngname & " Exists!!!!" & vbNewLine)
+                    duplicates += 1
+                    Debug.Write(duplicates & "> " & lngname & " Exists!!!!" & vbNewLine)
                 End If
             Else
                 ListBox1.Items.Add(lngpath)
@@ -511,62 +511,62 @@ ErrHandler:
         Next
     End Sub
     Function CheckFiles(ByRef TheFile As String) As Boolean
-        Dim testa As String
-        testa = TheFile
+        Dim target As String
+        target = TheFile
         On Error Resume Next
-        If InStr(testa, ".lnk") <> 0 Then
+        If InStr(target, ".lnk") <> 0 Then
             Dim objShell = New Shell32.Shell
-            Dim lnkFile As Object = testa
+            Dim lnkFile As Object = target
             Dim shortcut1 As Object
             Dim wshShell As Object = CreateObject("WScript.Shell")
             shortcut1 = wshShell.CreateShortcut(lnkFile)
-            testa = shortcut1.TargetPath
+            target = shortcut1.TargetPath
             shortcut1 = Nothing
             wshShell = Nothing
         End If
         ' A .lnk is judged by its target. If resolving fails, the error is ignored and the .lnk
         ' path itself is tested. Folder targets give False because File.Exists only matches files.
-        CheckFiles = System.IO.File.Exists(testa)
+        CheckFiles = System.IO.File.Exists(target)
 
     End Function
     Function GetLnkInfo(ByRef TheFile As String) As String
-        Dim testa As String
-        testa = TheFile
+        Dim target As String
+        target = TheFile
         On Error Resume Next
-        If InStr(testa, ".lnk") <> 0 Then
+        If InStr(target, ".lnk") <> 0 Then
             Dim objShell = New Shell32.Shell
-            Dim lnkFile As Object = testa
+            Dim lnkFile As Object = target
             Dim shortcut1 As Object
             Dim wshShell As Object = CreateObject("WScript.Shell")
             shortcut1 = wshShell.CreateShortcut(lnkFile)
-            testa = shortcut1.TargetPath
+            target = shortcut1.TargetPath
             shortcut1 = Nothing
             wshShell = Nothing
         End If
         ' Non-shortcut paths, and shortcuts that cannot be resolved, come back unchanged.
-        GetLnkInfo = testa
+        GetLnkInfo = target
 
     End Function
     Private Sub ProcFiles()
         If My.Settings.Sorted Then
-            Dim TLB As New ListBox
-            TLB.Sorted = True
+            Dim sortedEntries As New ListBox
+            sortedEntries.Sorted = True
             For t = 0 To ListBox1.Items.Count - 1
-                Dim tstuff As String
-                tstuff = System.IO.Path.GetFileNameWithoutExtension(LCase(ListBox1.Items.Item(t)))
+                Dim entry As String
+                entry = System.IO.Path.GetFileNameWithoutExtension(LCase(ListBox1.Items.Item(t)))
                 ' Entries become "name|path" so the hidden sorted ListBox orders by display name
                 ' rather than by folder, e.g. "notepad|c:\...\notepad.lnk".
-                tstuff = tstuff + "|"
-                tstuff = tstuff & LCase(ListBox1.Items.Item(t))
-                TLB.Items.Add(tstuff)
+                entry = entry + "|"
+                entry = entry & LCase(ListBox1.Items.Item(t))
+                sortedEntries.Items.Add(entry)
             Next
             ListBox1.Items.Clear()
 
-            For ct = 0 To TLB.Items.Count - 1
-                ListBox1.Items.Add(TLB.Items(ct))
+            For ct = 0 To sortedEntries.Items.Count - 1
+                ListBox1.Items.Add(sortedEntries.Items(ct))
 
             Next
-            TLB.Dispose()
+            sortedEntries.Dispose()
             ListBox1.Refresh()
 
             Dim thetext As String
@@ -624,7 +624,7 @@ ErrHandler:
 
     End Sub
 
-    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picStart.Click
+    Private Sub picStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picStart.Click
         GenStartMenu()
     End Sub
     Dim filter As CompanyUtils.Forms.ScrollPanelMessageFilter
@@ -846,7 +846,7 @@ ErrHandler:
         Label5.ForeColor = Color.White
     End Sub
 
-    Private Sub PictureBox2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
         Shell("Control.exe", )
     End Sub
 End Class

@@ -42,7 +42,7 @@ Public Class Form2
         pnlOverlays.Controls.Clear()
         pnlOverlays.AutoScroll = True
         Dim i As Integer = 0
-        Dim Pictos As Integer = 0
+        Dim rowTop As Integer = 0
         Dim FileCount As Integer = 0
         Dim leftPos As Integer
         Dim r As Integer
@@ -50,8 +50,8 @@ Public Class Form2
 
         Dim di As New IO.DirectoryInfo(dirPath)
 
-        For Each dra As System.IO.FileInfo In di.GetFiles(FileType) 'begin iterating through the files
-            ext = IO.Path.GetExtension(dra.FullName)
+        For Each file As System.IO.FileInfo In di.GetFiles(FileType) 'begin iterating through the files
+            ext = IO.Path.GetExtension(file.FullName)
             lcext = LCase(ext)
 
             If lcext = ".db" Then
@@ -60,7 +60,7 @@ Public Class Form2
 
             ' InStr returns a position, so a match anywhere in the full path, folder names
             ' included, skips the file.
-            If InStr(dra.FullName, "AlbumArt") Then
+            If InStr(file.FullName, "AlbumArt") Then
                 Continue For
             End If
 
@@ -74,7 +74,7 @@ Public Class Form2
             If TW > pnlOverlays.Width Then
                 i = 0
                 Dim r2 As Integer = ImgWid + 8
-                Pictos = Pictos + r2
+                rowTop = rowTop + r2
             End If
 
             Dim pPicture As Windows.Forms.PictureBox = New Windows.Forms.PictureBox
@@ -90,11 +90,11 @@ Public Class Form2
                 pPicture.Left = leftPos + 8
             End If
 
-            If Pictos <= 0 Then
-                Pictos = 0
+            If rowTop <= 0 Then
+                rowTop = 0
             End If
 
-            pPicture.Top = Pictos
+            pPicture.Top = rowTop
             Application.DoEvents()
             i = i + 1
 
@@ -105,13 +105,13 @@ Public Class Form2
             pPicture.SizeMode = PictureBoxSizeMode.Zoom
             pPicture.BackColor = BackColor
             ' Cover_Click reads the full path back from Tag; the tooltip shows only the file name.
-            pPicture.Tag = dra.FullName
+            pPicture.Tag = file.FullName
             pPicture.BorderStyle = BorderStyle.FixedSingle
-            pPicture.Image = GetThumb(dra.FullName, pPicture.Width, pPicture.Height)
+            pPicture.Image = GetThumb(file.FullName, pPicture.Width, pPicture.Height)
             Application.DoEvents()
             pPicture.Visible = True
-            Dim buh As String = System.IO.Path.GetFileName(dra.FullName)
-            ToolTip1.SetToolTip(pPicture, buh)
+            Dim fileName As String = System.IO.Path.GetFileName(file.FullName)
+            ToolTip1.SetToolTip(pPicture, fileName)
             Application.DoEvents()
             AddHandler pPicture.Click, AddressOf Cover_Click
             AddHandler pPicture.MouseEnter, AddressOf Cover_Enter
@@ -127,16 +127,16 @@ Public Class Form2
         pnlOverlays.Controls.Clear()
         pnlOverlays.AutoScroll = True
         Dim i As Integer = 0
-        Dim Pictos As Integer = 0
+        Dim rowTop As Integer = 0
         Dim leftPos As Integer
         Dim r As Integer
         Dim ImgWid As Integer = 40 'specifies the width of the final image, change it to your liking.
 
-        Dim SearchParams As New FileSearch(New DirectoryInfo(Path), FileType, "*")
-        SearchParams.Search(Nothing, Nothing, Nothing)
+        Dim search As New FileSearch(New DirectoryInfo(Path), FileType, "*")
+        search.Search(Nothing, Nothing, Nothing)
 
-        For Each dra As IO.FileInfo In SearchParams.Files
-            Dim fpath As String = dra.FullName
+        For Each file As IO.FileInfo In search.Files
+            Dim fpath As String = file.FullName
             ' Paths are lower-cased before they are stored, so Tag and tooltips carry the
             ' lower-case form.
             fpath = LCase(fpath)
@@ -152,7 +152,7 @@ Public Class Form2
             If TW > pnlOverlays.Width Then
                 i = 0
                 Dim r2 As Integer = ImgWid + 8
-                Pictos = Pictos + r2
+                rowTop = rowTop + r2
             End If
 
             Dim pPicture As Windows.Forms.PictureBox = New Windows.Forms.PictureBox
@@ -164,11 +164,11 @@ Public Class Form2
                 pPicture.Left = leftPos + 8
             End If
 
-            If Pictos <= 0 Then
-                Pictos = 0
+            If rowTop <= 0 Then
+                rowTop = 0
             End If
 
-            pPicture.Top = Pictos
+            pPicture.Top = rowTop
             i = i + 1
             pnlOverlays.Controls.Add(pPicture)
             pPicture.Width = ImgWid
@@ -180,8 +180,8 @@ Public Class Form2
             pPicture.Load()
             pPicture.BorderStyle = BorderStyle.FixedSingle
             pPicture.Visible = True
-            Dim buh As String = System.IO.Path.GetFileName(ListBox1.Items(x))
-            ToolTip1.SetToolTip(pPicture, buh)
+            Dim fileName As String = System.IO.Path.GetFileName(ListBox1.Items(x))
+            ToolTip1.SetToolTip(pPicture, fileName)
             Application.DoEvents()
             AddHandler pPicture.Click, AddressOf Cover_Click
             AddHandler pPicture.MouseEnter, AddressOf Cover_Enter
@@ -234,24 +234,22 @@ Public Class Form2
             End If
 
             UseTileFile = sender.tag
-            ' These locals shadow the form's PictureBox2 and PictureBox3 fields; the designer
-            ' controls are not touched here.
-            Dim PictureBox2 As New Windows.Forms.PictureBox
-            Dim PictureBox3 As New Windows.Forms.PictureBox
-            PictureBox3.ImageLocation = sender.tag
-            PictureBox3.Load()
-            PictureBox3.SizeMode = PictureBoxSizeMode.AutoSize
+            Dim resized As New Windows.Forms.PictureBox
+            Dim original As New Windows.Forms.PictureBox
+            original.ImageLocation = sender.tag
+            original.Load()
+            original.SizeMode = PictureBoxSizeMode.AutoSize
             Dim xSize As Size
             xSize.Height = 42
             xSize.Width = 42
             ' Scales to fit 42 by 42 while keeping the aspect ratio; see resizeImage.
-            PictureBox2.Image = resizeImage(PictureBox3.Image, xSize)
-            PictureBox2.SizeMode = PictureBoxSizeMode.AutoSize
-            PictureBox2.Refresh()
-            picNewTile.Image = PictureBox2.Image
+            resized.Image = resizeImage(original.Image, xSize)
+            resized.SizeMode = PictureBoxSizeMode.AutoSize
+            resized.Refresh()
+            picNewTile.Image = resized.Image
             ' SetTile copies this file, so the save must come first. The TEMP folder under the
             ' startup path must already exist.
-            PictureBox2.Image.Save(RealPath(Application.StartupPath & "\TEMP\NewTile.png"), Imaging.ImageFormat.Png)
+            resized.Image.Save(RealPath(Application.StartupPath & "\TEMP\NewTile.png"), Imaging.ImageFormat.Png)
             SetTile()
         End If
     End Sub
@@ -401,11 +399,11 @@ Public Class Form2
     End Sub
 
     Private Sub LoadColors()
-        Dim UID As Type = GetType(System.Drawing.Color)
+        Dim colorType As Type = GetType(System.Drawing.Color)
         ' The public static properties declared on Color are its named colours, Transparent
         ' included. Both combo boxes get the same names in reflection order, which the runtime
         ' does not promise to be alphabetical.
-        Dim MyProperties() As PropertyInfo = UID.GetProperties(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.DeclaredOnly)
+        Dim MyProperties() As PropertyInfo = colorType.GetProperties(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.DeclaredOnly)
 
         For Each MyPropertyInfo As PropertyInfo In MyProperties
             cbGrad1.Items.Add(MyPropertyInfo.Name)
@@ -438,8 +436,8 @@ Public Class Form2
             Dim itemFont As New Font("SegoeWP", 8.25, FontStyle.Regular)
             itemFont.Dispose()
             itemFont = Me.Font
-            Dim selector As Color = Color.FromName(itemText)
-            Dim b As Brush = New SolidBrush(selector)
+            Dim itemColor As Color = Color.FromName(itemText)
+            Dim b As Brush = New SolidBrush(itemColor)
             g.DrawString(itemText, itemFont, Brushes.Black, r.X, r.Top)
             ' The swatch starts 110 px in, past the colour name. Its width comes from the full
             ' item, so the part past the right edge is clipped.
@@ -647,8 +645,8 @@ Public Class Form2
             Dim itemFont As New Font("SegoeWP", 8.25, FontStyle.Regular)
             itemFont.Dispose()
             itemFont = Me.Font
-            Dim selector As Color = Color.FromName(itemText)
-            Dim b As Brush = New SolidBrush(selector)
+            Dim itemColor As Color = Color.FromName(itemText)
+            Dim b As Brush = New SolidBrush(itemColor)
             g.DrawString(itemText, itemFont, Brushes.Black, r.X, r.Top)
             g.FillRectangle(b, r.X + 110, r.Y + 2, r.Width - 10, r.Height - 5)
             b.Dispose()

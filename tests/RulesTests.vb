@@ -18,8 +18,8 @@ Public Class RulesTests
     End Sub
 
     <Fact>
-    Public Sub UpperCaseCapitalisesEachWordAndKeepsThePadding()
-        Assert.Equal("           My  App Two", Global.TextBar.Form1.UpperCase("           my  aPP TWO"))
+    Public Sub ProperCaseCapitalisesEachWordAndKeepsThePadding()
+        Assert.Equal("           My  App Two", Global.TextBar.Form1.ProperCase("           my  aPP TWO"))
     End Sub
 
     <Fact>
