@@ -71,10 +71,9 @@ Public Class Form1
         strFileDrop = LCase(strFileDrop)
         If InStr(strFileDrop, ".lnk") <> 0 Then
             Dim objShell = New Shell32.Shell
-            Dim lnkFile As Object = strFileDrop
             Dim shortcut1 As Object
             Dim wshShell As Object = CreateObject("WScript.Shell")
-            shortcut1 = wshShell.CreateShortcut(RealPath(lnkFile))
+            shortcut1 = wshShell.CreateShortcut(RealPath(strFileDrop))
             ' A dropped shortcut is replaced by its target, so the favourite points at the target,
             ' not at the dropped .lnk.
             strFileDrop = shortcut1.TargetPath
@@ -215,7 +214,6 @@ ErrHandler:
                 newpic.Image = picTemp.Image
                 picTemp.SizeMode = PictureBoxSizeMode.AutoSize
             End Try
-            Dim backpic As System.Windows.Forms.PictureBox = New PictureBox
             ' The tile is reloaded from tile.png for every label because JoinImages paints onto
             ' picTile.Image itself. Reusing the same bitmap would stack each icon on top of the
             ' previous ones.
@@ -226,14 +224,10 @@ ErrHandler:
             picTile.Load()
             picTile.Refresh()
             Application.DoEvents()
-            backpic.Image = picTile.Image
-            backpic.Refresh()
-            Application.DoEvents()
             picTile.Image = JoinImages(picTile.Image, newpic.Image)
             ' The label keeps this bitmap. The next call swaps picTile.Image for a fresh load
             ' instead of drawing on it again.
             MyLabel.Image = picTile.Image
-            backpic.Dispose()
             newpic.Image = Nothing
             newpic.Dispose()
             Application.DoEvents()
@@ -389,15 +383,15 @@ ErrHandler:
     End Sub
     Public Sub GetUserPic()
         Dim appDataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
-        Dim username As String = Environment.UserName.ToString()
+        Dim username As String = Environment.UserName
         Dim imagePath As String = appDataPath & "\Temp\" & username & ".bmp"
         ' Without the bitmap, PictureBox2 keeps its designer image; the user name is shown either
         ' way.
         If System.IO.File.Exists(imagePath) Then
-            FileCopy(imagePath, Application.StartupPath & "\" & Environment.UserName.ToString() & ".bmp")
+            FileCopy(imagePath, Application.StartupPath & "\" & username & ".bmp")
             ' 42 matches PictureBox2's 42 x 42 size. ResizeImageFile writes user.png, which is
             ' loaded next.
-            ResizeImageFile(RealPath(Application.StartupPath & "\" & Environment.UserName.ToString() & ".bmp"), 42)
+            ResizeImageFile(RealPath(Application.StartupPath & "\" & username & ".bmp"), 42)
             Application.DoEvents()
             PictureBox2.ImageLocation = RealPath(Application.StartupPath & "\user.png")
             PictureBox2.Load()
@@ -489,7 +483,6 @@ ErrHandler:
             Dim lngpath = file.FullName
             Dim lngname As String
             lngname = LCase(System.IO.Path.GetFileNameWithoutExtension(lngpath))
-            lngname = LCase(lngname)
             lngpath = LCase(lngpath)
 
             ' In Start Menu mode, names are deduplicated case-insensitively through ListBox3. A
@@ -516,10 +509,9 @@ ErrHandler:
         On Error Resume Next
         If InStr(target, ".lnk") <> 0 Then
             Dim objShell = New Shell32.Shell
-            Dim lnkFile As Object = target
             Dim shortcut1 As Object
             Dim wshShell As Object = CreateObject("WScript.Shell")
-            shortcut1 = wshShell.CreateShortcut(lnkFile)
+            shortcut1 = wshShell.CreateShortcut(target)
             target = shortcut1.TargetPath
             shortcut1 = Nothing
             wshShell = Nothing
@@ -535,10 +527,9 @@ ErrHandler:
         On Error Resume Next
         If InStr(target, ".lnk") <> 0 Then
             Dim objShell = New Shell32.Shell
-            Dim lnkFile As Object = target
             Dim shortcut1 As Object
             Dim wshShell As Object = CreateObject("WScript.Shell")
-            shortcut1 = wshShell.CreateShortcut(lnkFile)
+            shortcut1 = wshShell.CreateShortcut(target)
             target = shortcut1.TargetPath
             shortcut1 = Nothing
             wshShell = Nothing

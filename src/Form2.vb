@@ -30,7 +30,6 @@ Public Class Form2
     Dim filter As ScrollPanelMessageFilter
 
     Sub ListFiles(ByVal Path As String, ByVal FileType As String, ByVal Recurse As Boolean)
-        Dim dirPath As String = Path 'specifies the directory we will get the filenames from.  Change it to your liking.
         Dim ext As String
         Dim lcext As String
 
@@ -48,7 +47,7 @@ Public Class Form2
         Dim r As Integer
         Dim ImgWid As Integer = 40 'specifies the width of the final image, change it to your liking.
 
-        Dim di As New IO.DirectoryInfo(dirPath)
+        Dim di As New IO.DirectoryInfo(Path)
 
         For Each file As System.IO.FileInfo In di.GetFiles(FileType) 'begin iterating through the files
             ext = IO.Path.GetExtension(file.FullName)
@@ -225,10 +224,9 @@ Public Class Form2
             Debug.Write("Overlay: " & OverlayFile & vbCrLf)
             UseFade = True
 
-            ' LCase applies to the number InStr returns, not to the path. The string "0" converts
-            ' to False and any position converts to True, so any path containing "none.png" turns
-            ' fading off and points OverlayFile at the copy under the startup folder.
-            If LCase(InStr(OverlayFile, "none.png")) Then
+            ' Any path containing "none.png" turns fading off and points OverlayFile at the copy
+            ' under the startup folder.
+            If InStr(OverlayFile, "none.png") <> 0 Then
                 OverlayFile = Application.StartupPath & "\Overlays\none.png"
                 UseFade = False
             End If
@@ -447,7 +445,6 @@ Public Class Form2
     End Sub
 
     Private Sub cbGrad1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbGrad1.SelectedIndexChanged
-        My.Settings.BGColor = cbGrad1.Text
         ' Form1.BackColor is set before SetBGColor runs, opaque because a form refuses a clear
         ' colour; SetBGColor then gives "Transparent" this window's colour. This handler also fires
         ' when GetSettings assigns cbGrad1.Text.
@@ -654,7 +651,6 @@ Public Class Form2
     End Sub
 
     Private Sub cbGrad2_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbGrad2.SelectedIndexChanged
-        My.Settings.SecondColor = cbGrad2.Text
         ' Form1.picColor is the accent this form reads for hover and label highlights.
         Form1.picColor.BackColor = Color.FromName(cbGrad2.Text)
         My.Settings.SecondColor = cbGrad2.Text
