@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1 to 12: the bar, from its start to its rows, tabs, clicks, drops and pictures.
+''' The bar, from its start to its rows, tabs, clicks, drops and pictures.
 ''' </summary>
 Public Class Form1Tests
     Inherits BarTest

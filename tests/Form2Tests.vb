@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 13 to 21: the settings window, each change saved and passed on to the bar.
+''' The settings window, each change saved and passed on to the bar.
 ''' </summary>
 Public Class Form2Tests
     Inherits BarTest

@@ -1,6 +1,6 @@
 ''' <summary>
-''' The rules that the jobs rest on: listing, naming, colours, placing, transparency, the overlay
-''' gallery and the file search.
+''' The rules that the bar and its settings window rest on: listing, naming, colours, placing,
+''' transparency, the overlay gallery and the file search.
 ''' </summary>
 Public Class RulesTests
     Inherits BarTest
