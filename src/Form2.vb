@@ -431,9 +431,7 @@ Public Class Form2
         ' Index is -1 when there is no item to draw, such as the edit area with nothing selected.
         If e.Index >= 0 Then
             Dim itemText As String = CType(sender, ComboBox).Items.Item(e.Index).ToString()
-            Dim itemFont As New Font("SegoeWP", 8.25, FontStyle.Regular)
-            itemFont.Dispose()
-            itemFont = Me.Font
+            Dim itemFont As Font = Me.Font
             Dim itemColor As Color = Color.FromName(itemText)
             Dim b As Brush = New SolidBrush(itemColor)
             g.DrawString(itemText, itemFont, Brushes.Black, r.X, r.Top)
@@ -639,9 +637,7 @@ Public Class Form2
 
         If e.Index >= 0 Then
             Dim itemText As String = CType(sender, ComboBox).Items.Item(e.Index).ToString()
-            Dim itemFont As New Font("SegoeWP", 8.25, FontStyle.Regular)
-            itemFont.Dispose()
-            itemFont = Me.Font
+            Dim itemFont As Font = Me.Font
             Dim itemColor As Color = Color.FromName(itemText)
             Dim b As Brush = New SolidBrush(itemColor)
             g.DrawString(itemText, itemFont, Brushes.Black, r.X, r.Top)
